@@ -112,7 +112,6 @@ Public Class Base
             End If
             iDevice = lstDevices.SelectedIndex
             OpenPreviewWindow()
-            btnSave.Enabled = True
             picCapture.SizeMode = PictureBoxSizeMode.StretchImage
             CheckForUpdates()
             CheckTimesUsed()
@@ -125,7 +124,7 @@ Public Class Base
 #Region "API"
     Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal _
             hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal _
-            lParam As Object) As Integer
+            lParam As Integer) As Integer
 
     Public Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, _
             ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal y As Integer, _
