@@ -64,7 +64,7 @@ Public Class AutoUpdate
         End If
     End Sub
     Sub CheckForDetails()
-        Dim s1 As String = Application.StartupPath & "/version.txt"
+        Dim s1 As String = Application.StartupPath & "/versionTrial.txt"
         Dim s2 = My.Application.Info.Version.ToString()
 
         Try
@@ -78,7 +78,7 @@ Public Class AutoUpdate
     Sub UpdateSoftware()
         Dim dSetup = Application.StartupPath & "/Setup.exe"
         Try
-            My.Computer.Network.DownloadFile("http://dev.example-vendor.example/download/download.php?file=InSightTrial.exe", dSetup)
+            My.Computer.Network.DownloadFile(My.Settings.setupUrl, dSetup)
             ProgressBar1.Visible = True
             ProgressBar1.Enabled = True
             System.Diagnostics.Process.Start(dSetup)

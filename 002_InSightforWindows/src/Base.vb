@@ -244,7 +244,7 @@ Public Class Base
             My.Computer.FileSystem.DeleteFile(version)
         End If
         Try
-            My.Computer.Network.DownloadFile("http://dev.vendor.example/insight/versionTrial.txt", version)
+            My.Computer.Network.DownloadFile(My.Settings.versionUrl, version)
 
             Dim NewVersion As String
             NewVersion = My.Computer.FileSystem.ReadAllText(version)

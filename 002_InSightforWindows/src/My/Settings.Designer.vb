@@ -91,6 +91,24 @@ Namespace My
                 Me("timesUsed") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://dev.vendor.example/insight/versionTrial.txt")>  _
+        Public ReadOnly Property versionUrl() As String
+            Get
+                Return CType(Me("versionUrl"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://dev.example-vendor.example/download/download.php?file=InSightTrial.exe")>  _
+        Public ReadOnly Property setupUrl() As String
+            Get
+                Return CType(Me("setupUrl"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
