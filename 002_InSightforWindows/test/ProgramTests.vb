@@ -9,7 +9,8 @@ Public Class ProgramTests
             Start(Sub(Main)
                       Assert.Equal("InSight for Windows", Main.FormTitle.Text)
                       Assert.NotNull(Main.FIcon.Image)
-                      Assert.Equal(Pixel(App.Resources.ISBG), Pixel(Main.MCP.BackgroundImage))
+                      Dim Themes = {App.Resources.ISBG, App.Resources.ISBGR, App.Resources.ISBGB, App.Resources.ISBGG}
+                      Assert.Equal(Pixel(Themes(App.Settings.theme)), Pixel(Main.MCP.BackgroundImage))
                       App.Settings.theme = 2
                   End Sub)
             Dim Uses As Integer = App.Settings.timesUsed, Address As String = App.Settings.versionUrl
@@ -29,7 +30,7 @@ Public Class ProgramTests
                       Raise(Main.PictureBox3, "OnClick")
                       Dim Settings As isSettings = App.MyProject.Forms.isSettings
                       Assert.True(Settings.Visible)
-                      Dim Themes = {("Red", 1, App.Resources.ISBGR), ("Blue", 2, App.Resources.ISBGB), ("Green", 3, App.Resources.ISBGG), ("Default", 0, App.Resources.ISBG)}
+                      Dim Themes = {("Red", 1, App.Resources.ISBGR), ("Default", 0, App.Resources.ISBG), ("Blue", 2, App.Resources.ISBGB), ("Green", 3, App.Resources.ISBGG)}
                       For Each Theme In Themes
                           Settings.ComboBox1.SelectedItem = Theme.Item1
                           Raise(Settings.CustomButton3, "OnClick")
@@ -38,8 +39,8 @@ Public Class ProgramTests
                       Next
                       Settings.ComboBox1.SelectedIndex = Settings.ComboBox1.Items.Count - 1
                       Raise(Settings.CustomButton3, "OnClick")
-                      Assert.Equal(Pixel(App.Resources.ISBG), Pixel(Main.MCP.BackgroundImage))
-                      Assert.Equal(0, App.Settings.theme)
+                      Assert.Equal(Pixel(App.Resources.ISBGG), Pixel(Main.MCP.BackgroundImage))
+                      Assert.Equal(3, App.Settings.theme)
 
                       Dim AboutText As String = Nothing
                       Answers.Answer = Sub(Dialog) AboutText = CType(Dialog, About).LabelTitle.Text & " " & CType(Dialog, About).LabelVersion.Text
