@@ -4,7 +4,7 @@
 ''' </summary>
 <ToolboxBitmap("c:\button.bmp")> _
 Public Class CustomThreePartButton
-    Private ButtonID As Integer = 0
+    Private Shared ButtonID As Integer = 0
     Public Property ButtonText As String
         Get
             Return _BLabel
@@ -116,8 +116,7 @@ Public Class CustomThreePartButton
 
     Public Sub New()
         InitializeComponent()
-        ' ButtonID is a per-instance field starting at 0, so every new button is labelled
-        ' "Button1".
+        ' ButtonID is shared by all buttons, so each new button is labelled with the next number.
         ButtonID += 1
         ' Runs after InitializeComponent so the child controls and their images exist; height
         ' follows the middle image, cap widths their images.
@@ -139,7 +138,7 @@ Public Class CustomThreePartButton
     Private Sub Panel1_BackgroundImageChanged(sender As Object, e As EventArgs) Handles Panel1.BackgroundImageChanged
         ' Height and maximum height follow the middle image.
         Me.Height = Panel1.BackgroundImage.Height
-        MaximumSize = New Size(Width, Panel1.BackgroundImage.Height)
+        MaximumSize = New Size(0, Panel1.BackgroundImage.Height)
     End Sub
 
 

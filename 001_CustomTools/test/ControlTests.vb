@@ -79,6 +79,10 @@ Public Class ControlTests
 
             Raise(Button.Label1, "OnClick")
             Assert.Equal(1, Clicks)
+
+            Dim Wider As Integer = Button.Width + 40
+            Button.Width = Wider
+            Assert.Equal(Wider, Button.Width)
         End Using
     End Sub
 
