@@ -78,7 +78,7 @@ Public Class AutoUpdate
     Sub UpdateSoftware()
         Dim dSetup = Application.StartupPath & "/Setup.exe"
         Try
-            My.Computer.Network.DownloadFile(My.Settings.setupUrl, dSetup)
+            My.Computer.Network.DownloadFile(My.Settings.setupUrl, dSetup, "", "", False, 100000, True)
             ProgressBar1.Visible = True
             ProgressBar1.Enabled = True
             System.Diagnostics.Process.Start(dSetup)

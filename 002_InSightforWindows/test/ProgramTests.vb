@@ -191,6 +191,22 @@ Public Class ProgramTests
                 Start()
                 Assert.Empty(Answers.Texts)
             End Using
+            File.Delete(Setup)
+            Using Server = Serve("9.9.9.9"), Answers As New Boxes
+                Dim Program As String = App.Settings.setupUrl
+                App.Settings("setupUrl") = App.Settings.versionUrl
+                Answers.Answer = Sub(Dialog)
+                                     Using Inner As New Boxes
+                                         Raise(CType(Dialog, AutoUpdate).CustomButton1, "OnClick")
+                                         App.Settings("setupUrl") = Program
+                                         Raise(CType(Dialog, AutoUpdate).CustomButton1, "OnClick")
+                                         Answers.Texts.AddRange(Inner.Texts)
+                                     End Using
+                                 End Sub
+                Start(Sub(Main) Assert.True(Main.IsDisposed, "the program went on after a second Update!"))
+                Assert.Equal({"Update Available", "No version info has been found"}, Answers.Texts)
+                Assert.Equal(File.ReadAllBytes(GetType(UpdateServer.UpdateServer).Assembly.Location), File.ReadAllBytes(Setup))
+            End Using
         Finally
             File.Delete(Setup)
         End Try
