@@ -15,10 +15,10 @@ Public Class AutoUpdate
             Me.Location = NewPoint
         End If
     End Sub
-    Private Sub Base_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub AutoUpdate_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         MFAN.FadeOut(Me)
     End Sub
-    Private Sub Base_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub AutoUpdate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MFAN.FadeIn(Me)
         FormTitle.Text = Me.Text
         FIcon.Image = Me.Icon.ToBitmap

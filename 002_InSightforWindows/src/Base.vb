@@ -4,7 +4,7 @@ Public Class Base
     Private NewPoint As New Point
     Private HCB As Boolean = True
 
-    Private Sub PictureBox3_Click1(sender As Object, e As EventArgs) Handles PictureBox3.Click
+    Private Sub PictureBox3_Click(sender As Object, e As EventArgs) Handles PictureBox3.Click
         isSettings.Show()
     End Sub
 
@@ -26,11 +26,11 @@ Public Class Base
     End Sub
 
 
-    Private Sub CaptureBTN_MouseEnter(sender As Object, e As EventArgs) Handles btnSave.MouseEnter
+    Private Sub btnSave_MouseEnter(sender As Object, e As EventArgs) Handles btnSave.MouseEnter
         btnSave.BackgroundImage = My.Resources.CPBTNON
     End Sub
 
-    Private Sub CaptureBTN_MouseLeave(sender As Object, e As EventArgs) Handles btnSave.MouseLeave
+    Private Sub btnSave_MouseLeave(sender As Object, e As EventArgs) Handles btnSave.MouseLeave
         btnSave.BackgroundImage = My.Resources.CPBTNOFF
     End Sub
     Private Sub MBCS_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles MBCS.MouseDown, FormTitle.MouseDown
@@ -85,7 +85,7 @@ Public Class Base
         End If
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Base_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             FormTitle.Text = Me.Text
             FIcon.Image = Me.Icon.ToBitmap
@@ -219,7 +219,7 @@ Public Class Base
         End If
     End Sub
 
-    Private Sub Form1_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub Base_Closing(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ClosePreviewWindow()
         MFAN.FadeOut(Me)
     End Sub

@@ -19,12 +19,12 @@ Public Class BuyNow
         End If
     End Sub
 
-    Private Sub Base_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub BuyNow_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         MFAN.FadeOut(Me)
 
     End Sub
 
-    Private Sub Base_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub BuyNow_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         MFAN.FadeIn(Me)
         FormTitle.Text = Me.Text
         FIcon.Image = Me.Icon.ToBitmap

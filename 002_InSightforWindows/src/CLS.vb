@@ -1,11 +1,11 @@
 Public Class CLS
     Inherits System.Windows.Forms.Button
-    Private Sub SKOButton_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
+    Private Sub CLS_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
         Me.BackgroundImage = My.Resources.DisapearOn
 
     End Sub
 
-    Private Sub SKOButton_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
+    Private Sub CLS_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
         Me.BackgroundImage = My.Resources.Disapear
 
     End Sub

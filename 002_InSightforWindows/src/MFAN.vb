@@ -101,13 +101,13 @@ Public Class MIN
             _BLabel = value
         End Set
     End Property
-    Private Sub SKOButton_MouseEnter( _
+    Private Sub MIN_MouseEnter( _
     ByVal sender As Object, _
     ByVal e As System.EventArgs) _
     Handles Me.MouseEnter
         BackgroundImage = My.Resources.MinimizeOn
     End Sub
-    Private Sub SKOButton_MouseLeave( _
+    Private Sub MIN_MouseLeave( _
     ByVal sender As Object, _
     ByVal e As System.EventArgs) _
     Handles Me.MouseLeave

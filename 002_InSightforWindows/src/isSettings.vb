@@ -17,10 +17,10 @@ Public Class isSettings
             Me.Location = NewPoint
         End If
     End Sub
-    Private Sub Base_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub isSettings_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         MFAN.FadeOut(Me)
     End Sub
-    Private Sub Base_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub isSettings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MFAN.FadeIn(Me)
         FormTitle.Text = Me.Text
         FIcon.Image = Me.Icon.ToBitmap
