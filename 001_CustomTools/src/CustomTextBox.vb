@@ -152,14 +152,10 @@ Public Class CustomTextBox
         TextBox1.Text = vbNullString
     End Sub
     Private Sub CustomTextBox_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
-        Dim b As New SolidBrush(Color.FromArgb(0, 0, 0))
-        Dim myPen As Pen = New Pen(b, 1)
-        Dim bb As New SolidBrush(Color.FromArgb(99, 99, 99))
-        Dim myPen2 As Pen = New Pen(bb, 1)
-        Dim bbb As New SolidBrush(Color.FromArgb(204, 204, 204))
-        Dim myPen3 As Pen = New Pen(bbb, 1)
-        Dim bbbb As New SolidBrush(Color.FromArgb(229, 229, 229))
-        Dim myPen4 As Pen = New Pen(bbbb, 1)
+        Dim myPen As New Pen(Color.FromArgb(0, 0, 0), 1)
+        Dim myPen2 As New Pen(Color.FromArgb(99, 99, 99), 1)
+        Dim myPen3 As New Pen(Color.FromArgb(204, 204, 204), 1)
+        Dim myPen4 As New Pen(Color.FromArgb(229, 229, 229), 1)
         ' Rectangles span x = -1 to Width, so their sides fall outside the client area; rows 1 to
         ' 3 shade in grays, and black is drawn last.
         e.Graphics.DrawPath(myPen2, Shape.RoundedRectangle(New Rectangle(-1, 1, Width + 1, Height - 1), 100, Shape.Corner.None))
