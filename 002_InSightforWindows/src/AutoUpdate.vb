@@ -64,13 +64,13 @@ Public Class AutoUpdate
         End If
     End Sub
     Sub CheckForDetails()
-        Dim s1 As String = Application.StartupPath & "/versionTrial.txt"
-        Dim s2 = My.Application.Info.Version.ToString()
+        Dim version As String = Application.StartupPath & "/versionTrial.txt"
+        Dim versionText = My.Application.Info.Version.ToString()
 
         Try
-            Dim sText As String = My.Computer.FileSystem.ReadAllText(s1)
-            CurVer.Text = s2
-            NewVer.Text = sText.ToString()
+            Dim NewVersion As String = My.Computer.FileSystem.ReadAllText(version)
+            CurVer.Text = versionText
+            NewVer.Text = NewVersion
         Catch ex As Exception
             MsgBox("No version info has been found")
         End Try

@@ -180,10 +180,7 @@ Public Class Base
 
 
     Public Sub OpenPreviewWindow()
-        Dim iHeight As Integer = picCapture.Height
-        Dim iWidth As Integer = picCapture.Width
-        Dim d As String = iDevice
-        hHwnd = capCreateCaptureWindowA(d, WS_VISIBLE Or WS_CHILD, 0, 0, 640, 480, picCapture.Handle.ToInt32, 0)
+        hHwnd = capCreateCaptureWindowA(CStr(iDevice), WS_VISIBLE Or WS_CHILD, 0, 0, 640, 480, picCapture.Handle.ToInt32, 0)
         If SendMessage(hHwnd, WM_CAP_DRIVER_CONNECT, iDevice, 0) Then
             SendMessage(hHwnd, WM_CAP_SET_SCALE, True, 0)
             SendMessage(hHwnd, WM_CAP_SET_PREVIEWRATE, 66, 0)

@@ -53,7 +53,7 @@ Public Class isSettings
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Resizes by how far the cursor has moved from the press point within the grip; moving
             ' 5 pixels right of it widens the window by 5.
-            Me.Size -= New Size((XP - e.X), (YP - e.Y))
+            Me.Size -= New Size(XP - e.X, YP - e.Y)
         End If
     End Sub
     Private Sub Fscbtnc1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Fscbtnc1.Click
@@ -66,7 +66,7 @@ Public Class isSettings
                 Fscbtnc1.maximized = False
             End If
         Else
-            Me.Size = (New Size((My.Settings.iniW), (My.Settings.iniH)))
+            Me.Size = New Size(My.Settings.iniW, My.Settings.iniH)
         End If
     End Sub
 
