@@ -4,10 +4,10 @@ Public Class MFAN
 
     Public Shared Sub SlideIn(ByVal Item As Control, ByVal OSCB As Control)
 
-        Dim Qty As Double
+        Dim Position As Double
 
-        For Qty = Item.Left To 80 Step 2.5
-            Item.Left = Qty
+        For Position = Item.Left To 80 Step 2.5
+            Item.Left = Position
             ' Sleep blocks this thread, so Refresh is needed to repaint each step.
             Item.Refresh()
             Sleep(1)
@@ -27,44 +27,44 @@ Public Class MFAN
 
     Public Shared Sub SlideOut(ByVal Item As Control, ByVal OSCB As Control)
 
-        Dim Qty As Double
+        Dim Position As Double
 
         OSCB.BackgroundImage = My.Resources.FUPC
 
         If Item.Visible = False Then Item.Visible = True
 
-        For Qty = Item.Left To 0 Step -2.5
-            Item.Left = Qty
+        For Position = Item.Left To 0 Step -2.5
+            Item.Left = Position
             Item.Refresh()
             Sleep(1)
         Next
 
     End Sub
 
-    Public Shared Sub FadeIn(ByVal Cell As Form)
+    Public Shared Sub FadeIn(ByVal Window As Form)
 
-        Dim FPIN As Double
+        Dim Level As Double
 
         ' The 1.1 bound keeps the step near 1.0 despite floating-point drift.
-        For FPIN = 0 To 1.1 Step 0.2
+        For Level = 0 To 1.1 Step 0.2
 
-            Cell.Opacity = FPIN
-            Cell.Refresh()
+            Window.Opacity = Level
+            Window.Refresh()
             Sleep(50)
         Next
 
     End Sub
 
-    Public Shared Sub FadeOut(ByVal Cell As Form)
+    Public Shared Sub FadeOut(ByVal Window As Form)
 
-        Dim FPOT As Double
+        Dim Level As Double
 
         ' Steps are 1.1, 0.7 and 0.3; the loop stops before 0, so 0.3 is the last opacity set
         ' here.
-        For FPOT = 1.1 To 0 Step -0.4
+        For Level = 1.1 To 0 Step -0.4
 
-            Cell.Opacity = FPOT
-            Cell.Refresh()
+            Window.Opacity = Level
+            Window.Refresh()
             Sleep(50)
         Next
 
